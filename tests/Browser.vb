@@ -25,7 +25,7 @@ Friend Class Browser
 
     ''' <summary>Posts the form, with the fields named in pairs (name, value) changed from what the page shows.</summary>
     Public Sub Post(ByVal ParamArray changes() As String)
-        Dim form As New Dictionary(Of String, String) From {{List, Selected}, {DateBox, ""}, {Remark, RemarkText}}
+        Dim form As New Dictionary(Of String, String) From {{List, Selected}, {DateBox, DateText}, {Remark, RemarkText}}
         For Each hidden As Match In Regex.Matches(Html, "<input type=""hidden"" name=""([^""]+)"" id=""[^""]*"" value=""([^""]*)""")
             form(hidden.Groups(1).Value) = WebUtility.HtmlDecode(hidden.Groups(2).Value)
         Next
@@ -45,6 +45,12 @@ Friend Class Browser
     Public ReadOnly Property Selected() As String
         Get
             Return Regex.Match(Html, "<option selected=""selected"" value=""([^""]*)""").Groups(1).Value
+        End Get
+    End Property
+
+    Public ReadOnly Property DateText() As String
+        Get
+            Return WebUtility.HtmlDecode(Regex.Match(Html, "<input type=""text"" value=""([^""]*)"" name=""" & Regex.Escape(DateBox) & """").Groups(1).Value)
         End Get
     End Property
 
