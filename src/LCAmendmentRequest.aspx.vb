@@ -126,6 +126,10 @@ Public Class LCAmendmentRequest
             Show("Enter Remark")
             Valid = False
             Return Valid
+        ElseIf uxAmendmentDate.Text = "" Then
+            Show("Enter Amendment Date")
+            Valid = False
+            Return Valid
 
         End If
         Return Valid

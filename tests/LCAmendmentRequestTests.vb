@@ -47,13 +47,15 @@ Public Class LCAmendmentRequestTests
     End Sub
 
     <Fact>
-    Public Sub SubmittingWithoutAnLCNumberOrARemarkShowsTheChecksMessages()
+    Public Sub SubmittingWithoutAnLCNumberARemarkOrAnAmendmentDateShowsTheChecksMessages()
         Dim browser As New Browser(100, 10)
         browser.Post(Browser.Remark, "A remark", Browser.Save, "Submit")
         Assert.Equal("Select LC Number Type", browser.Message)
         browser.Pick("LC-2026-0001")
         browser.Post(Browser.Save, "Submit")
         Assert.Equal("Enter Remark", browser.Message)
+        browser.Post(Browser.Remark, "A remark", Browser.Save, "Submit")
+        Assert.Equal("Enter Amendment Date", browser.Message)
     End Sub
 
     <Fact>
