@@ -110,8 +110,8 @@ Namespace ASP
         Private Function __BuildControluxAmendmentDate() As usercontrols_tssipldatepicker_ascx
             Dim datePicker As New usercontrols_tssipldatepicker_ascx()
             uxAmendmentDate = datePicker
-            DirectCast(datePicker, UserControl).InitializeAsUserControl(Me.Page)
-            DirectCast(datePicker, Control).ID = "uxAmendmentDate"
+            datePicker.InitializeAsUserControl(Me.Page)
+            datePicker.ID = "uxAmendmentDate"
             Return datePicker
         End Function
 
