@@ -42,7 +42,7 @@ Public Class LCAmendmentRequest
         LCAmendment_Sanctioned = 803
     End Enum
     Private Sub PopulateLCNumber()
-        Dim ds As New DataSet
+        Dim ds As DataSet
         Dim objAmendmentLC As New MelleLio.WsHelpDesk.Proxy.RequestClient
 
 
@@ -69,7 +69,7 @@ Public Class LCAmendmentRequest
 
     End Sub
     Protected Sub uxLCNumberType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxLCNumberType.SelectedIndexChanged
-        Dim ds As New DataSet
+        Dim ds As DataSet
         Dim objAmendmentLC As New MelleLio.WsHelpDesk.Proxy.RequestClient
 
 
