@@ -94,7 +94,7 @@ Public Class LCAmendmentRequest
 
         ' Only a positive id means a new request was created. Zero or negative is reported as
         ' already submitted.
-        If Not iRequestID <= 0 Then
+        If iRequestID > 0 Then
             Show(String.Format("LCAmendment request submitted successfully and your Request ID is [ {0} ]", iRequestID.ToString()))
             ' Only the remark is cleared, so the chosen LC number stays selected.
             clear()
