@@ -85,12 +85,12 @@ Public Class LCAmendmentRequest
     End Sub
 
     Protected Sub uxSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxSave.Click
-        Dim objOption As MelleLio.WsHelpDesk.Proxy.RequestClient
+        Dim objAmendmentLC As MelleLio.WsHelpDesk.Proxy.RequestClient
         Dim iRequestID As Integer = 0
         If validateLCAmendment() = False Then Exit Sub
-        objOption = New MelleLio.WsHelpDesk.Proxy.RequestClient
+        objAmendmentLC = New MelleLio.WsHelpDesk.Proxy.RequestClient
 
-        iRequestID = objOption.Save_LCAmendment(Pelravia.Bank.SessionHelper.User.UserId, Session("HelpDesk_AccountId"), ViewState("lcapplicationid"), uxLCNumberType.SelectedValue, uxAmendmentDate.Text, Pelravia.Bank.SessionHelper.SelectedAccountOrgElementId, eRequestStatus.LCAmendment_Pending, uxremark.Text, eRequestType.LCAmendment)
+        iRequestID = objAmendmentLC.Save_LCAmendment(Pelravia.Bank.SessionHelper.User.UserId, Session("HelpDesk_AccountId"), ViewState("lcapplicationid"), uxLCNumberType.SelectedValue, uxAmendmentDate.Text, Pelravia.Bank.SessionHelper.SelectedAccountOrgElementId, eRequestStatus.LCAmendment_Pending, uxremark.Text, eRequestType.LCAmendment)
 
         ' Only a positive id means a new request was created. Zero or negative is reported as
         ' already submitted.
